@@ -49,10 +49,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor1() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L1"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor1"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L1") = value
+                Me("LeftColor1") = value
             End Set
         End Property
         
@@ -61,10 +61,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor2() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L2"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor2"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L2") = value
+                Me("LeftColor2") = value
             End Set
         End Property
         
@@ -73,10 +73,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor3() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L3"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor3"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L3") = value
+                Me("LeftColor3") = value
             End Set
         End Property
         
@@ -85,10 +85,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor4() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L4"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor4"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L4") = value
+                Me("LeftColor4") = value
             End Set
         End Property
         
@@ -97,10 +97,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor5() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L5"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor5"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L5") = value
+                Me("LeftColor5") = value
             End Set
         End Property
         
@@ -109,10 +109,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor6() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L6"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor6"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L6") = value
+                Me("LeftColor6") = value
             End Set
         End Property
         
@@ -121,10 +121,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property LeftColor7() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L7"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor7"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L7") = value
+                Me("LeftColor7") = value
             End Set
         End Property
         
@@ -133,10 +133,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("Red")>  _
         Public Property LeftColor8() As Global.System.Drawing.Color
             Get
-                Return CType(Me("L8"),Global.System.Drawing.Color)
+                Return CType(Me("LeftColor8"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("L8") = value
+                Me("LeftColor8") = value
             End Set
         End Property
         
@@ -145,10 +145,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor1() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R1"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor1"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R1") = value
+                Me("RightColor1") = value
             End Set
         End Property
         
@@ -157,10 +157,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor2() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R2"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor2"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R2") = value
+                Me("RightColor2") = value
             End Set
         End Property
         
@@ -169,10 +169,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor3() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R3"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor3"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R3") = value
+                Me("RightColor3") = value
             End Set
         End Property
         
@@ -181,10 +181,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor4() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R4"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor4"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R4") = value
+                Me("RightColor4") = value
             End Set
         End Property
         
@@ -193,10 +193,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor5() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R5"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor5"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R5") = value
+                Me("RightColor5") = value
             End Set
         End Property
         
@@ -205,10 +205,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor6() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R6"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor6"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R6") = value
+                Me("RightColor6") = value
             End Set
         End Property
         
@@ -217,10 +217,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("255, 192, 192")>  _
         Public Property RightColor7() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R7"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor7"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R7") = value
+                Me("RightColor7") = value
             End Set
         End Property
         
@@ -229,10 +229,10 @@ Namespace My
          Global.System.Configuration.DefaultSettingValueAttribute("Red")>  _
         Public Property RightColor8() As Global.System.Drawing.Color
             Get
-                Return CType(Me("R8"),Global.System.Drawing.Color)
+                Return CType(Me("RightColor8"),Global.System.Drawing.Color)
             End Get
             Set
-                Me("R8") = value
+                Me("RightColor8") = value
             End Set
         End Property
         
