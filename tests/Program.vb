@@ -3,8 +3,6 @@ Imports System.Reflection
 Imports System.Threading
 Imports LedMeter
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Starts the program as My.MyApplication does, with a sound folder for the capture stand-in and a
 ''' board folder for the board stand-in, and drives its form on the test's thread.
@@ -74,7 +72,7 @@ Public Class Program
     End Function
 
     Public Function Lamps(side As String) As Integer()
-        Return Enumerable.Range(1, 8).Select(Function(i) CInt(CType(GetType(MainForm).GetField(side & "Led" & i, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form), InstrumentationLib.Led).Bright)).ToArray()
+        Return Enumerable.Range(1, 8).Select(Function(i) CInt(CType(GetType(MainForm).GetProperty(side & "Led" & i).GetValue(Form), InstrumentationLib.Led).Bright)).ToArray()
     End Function
 
     ''' <summary>What a mouse click does: the control's own click handling.</summary>

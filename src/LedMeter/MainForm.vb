@@ -205,17 +205,8 @@ Partial Public Class MainForm
         handle = 0
     End Sub
 
-    Private Sub trbSpeed_scan_ValueChanged(sender As Object, e As EventArgs) Handles trbSpeed_scan.ValueChanged
-        SettingsAccess.Settings.Speed = trbSpeed_scan.Value
-    End Sub
-
     Private Sub trbLevel_ValueChanged(sender As Object, e As EventArgs) Handles trbLevel.ValueChanged
         _effectIndex = trbLevel.Value
-        SettingsAccess.Settings.Level = trbLevel.Value
-    End Sub
-
-    Private Sub NumericSeconds_ValueChanged(sender As Object, e As EventArgs) Handles NumericSeconds.ValueChanged
-        SettingsAccess.Settings.Seconds = NumericSeconds.Value
     End Sub
 
     Private Sub chbManual_Click(sender As Object, e As EventArgs) Handles chbManual.Click
@@ -237,13 +228,11 @@ Partial Public Class MainForm
         chbPause.Checked = mode = 1
         chbTime.Checked = mode = 2
         _lastTick = TimeOfDay
-        SettingsAccess.Settings.Autoeffect = mode
     End Sub
 
     Private Sub SelectEffect(effect As Integer)
         _currentEffect = effect
         dgEffectos.CurrentCell = dgEffectos.Rows(effect).Cells(0)
-        SettingsAccess.Settings.Numb_eff = effect
     End Sub
 
     ''' <summary>A click on a name chooses that effect; a click on its State switches it on or to "None".</summary>
@@ -270,8 +259,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub NotifyIcon_DoubleClick(sender As Object, e As EventArgs) Handles NotifyIcon.DoubleClick
+        ' Show raises Resize while the window is still minimised, which would hide it again.
+        RemoveHandler Resize, AddressOf MainForm_Resize
         Show()
         WindowState = FormWindowState.Normal
+        AddHandler Resize, AddressOf MainForm_Resize
         Activate()
     End Sub
 
@@ -281,7 +273,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start(LinkLabel1.Text)
+        ' Mono's shell execute opens no web address, so there the desktop's opener is asked by name.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", LinkLabel1.Text)
+        Else
+            Process.Start(LinkLabel1.Text)
+        End If
     End Sub
 
     Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
@@ -291,6 +288,13 @@ Partial Public Class MainForm
         CloseBoard(_lastSecond, _isPaused)
         CloseBoard(_pauseTicks, _isManual)
         NotifyIcon.Visible = False
+        ' Kept for the next start; My.Application saves the settings at shutdown (SaveMySettingsOnExit).
+        Dim settings = SettingsAccess.Settings
+        settings.Speed = trbSpeed_scan.Value
+        settings.Level = trbLevel.Value
+        settings.Seconds = NumericSeconds.Value
+        settings.Autoeffect = _autoEffectMode
+        settings.Numb_eff = _currentEffect
     End Sub
 
 End Class
