@@ -103,5 +103,6 @@ Public Class Program
         If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Form.Close()
         Pump(50)
         Directory.Delete(Folder, True)
+        File.Delete(EffectsFile)
     End Sub
 End Class

@@ -125,6 +125,8 @@ Partial Public Class MainForm
         dataGridViewCheckBoxColumn2.TrueValue = "On"
         dataGridViewCheckBoxColumn2.FalseValue = "None"
         dataGridViewCheckBoxColumn2.ReadOnly = True
+        ' Mono's fill leaves out a column sized to its header, which pushes the State column out of view.
+        dataGridViewCheckBoxColumn2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         For i As Integer = 0 To _effectNames.Length - 1
             dgEffectos.Rows.Add(_effectNames(i), If(i < _savedEffects.Count AndAlso _savedEffects(i) = "None", "None", "On"))
         Next
@@ -244,6 +246,15 @@ Partial Public Class MainForm
             cell.Value = If(cell.Value = "None", "On", "None")
             File.WriteAllLines(_effectFileName, dgEffectos.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CStr(row.Cells(1).Value)))
         End If
+    End Sub
+
+    ''' <summary>Draws the State box checked for "On": Mono draws a box for no string value.</summary>
+    Private Sub dgEffectos_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles dgEffectos.CellPainting
+        If e.ColumnIndex <> 1 OrElse e.RowIndex < 0 Then Return
+        e.PaintBackground(e.CellBounds, True)
+        Dim box As New Rectangle(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2, 13, 13)
+        ControlPaint.DrawCheckBox(e.Graphics, box, If(CStr(e.Value) = "None", ButtonState.Normal, ButtonState.Checked))
+        e.Handled = True
     End Sub
 
     Private Sub effect_up_Click(sender As Object, e As EventArgs) Handles effect_up.Click
