@@ -48,12 +48,6 @@ Public Class CaptureDevicesCollection
         Next
     End Sub
 
-    Public ReadOnly Property Count As Integer
-        Get
-            Return _devices.Count
-        End Get
-    End Property
-
     Default Public ReadOnly Property Item(index As Integer) As DeviceInformation
         Get
             Return _devices(index)
