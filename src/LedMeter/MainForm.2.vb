@@ -1880,7 +1880,7 @@ Partial Public Class MainForm
                         ' for effect i, 0..11.
                         _currentEffect = index
 
-                        dgEffectos.CurrentCell = dgEffectos.Rows(_currentEffect).Cells(0)
+                        BeginInvoke(New MethodInvoker(Sub() dgEffectos.CurrentCell = dgEffectos.Rows(index).Cells(0)))
                     End If
                 Else
                     _bytesCaptured = 0
@@ -1901,7 +1901,7 @@ Partial Public Class MainForm
                         Loop
                     Loop
                     _currentEffect = index
-                    dgEffectos.CurrentCell = dgEffectos.Rows(_currentEffect).Cells(0)
+                    BeginInvoke(New MethodInvoker(Sub() dgEffectos.CurrentCell = dgEffectos.Rows(index).Cells(0)))
                 End If
             End If
 
