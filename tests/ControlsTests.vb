@@ -46,10 +46,14 @@ Public Class ControlsTests
             Dim form = program.Start()
             form.NumericSeconds.Value = 2
             LeaveOnlyOn(program, 5)
+            Dim offUiThread As Boolean
+            AddHandler form.dgEffectos.CurrentCellChanged, Sub() offUiThread = offUiThread OrElse form.InvokeRequired
             Program.Click(form.chbTime)
             Program.Pump(900)
             Assert.Equal(0, program.Field(Of Integer)("_currentEffect"))
             Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_currentEffect") = 5, 2500))
+            Assert.True(Program.WaitFor(Function() form.dgEffectos.CurrentRow.Index = 5))
+            Assert.False(offUiThread, "the row was selected from the capture thread")
         End Using
     End Sub
 
@@ -122,6 +126,7 @@ Public Class ControlsTests
             SettingsAccess.Settings.Save()
             Dim saved As New My.MySettings()
             Assert.Equal({95, 25, 7, 2, 4}, {saved.Level, saved.Speed, CInt(saved.Seconds), saved.Autoeffect, saved.Numb_eff})
+            Assert.Equal({Color.FromArgb(255, 192, 192).ToArgb(), Color.Red.ToArgb()}, {saved.LeftColor1.ToArgb(), saved.RightColor8.ToArgb()})
 
             form = program.Start()
             Assert.Equal({95, 25, 7}, {form.trbLevel.Value, form.trbSpeed_scan.Value, CInt(form.NumericSeconds.Value)})

@@ -306,6 +306,11 @@ Partial Public Class MainForm
         settings.Seconds = NumericSeconds.Value
         settings.Autoeffect = _autoEffectMode
         settings.Numb_eff = _currentEffect
+        ' Mono saves a setting that was only read as empty, so each tray colour is set to what it reads.
+        For i As Integer = 1 To 8
+            settings("LeftColor" & i) = settings("LeftColor" & i)
+            settings("RightColor" & i) = settings("RightColor" & i)
+        Next
     End Sub
 
 End Class
