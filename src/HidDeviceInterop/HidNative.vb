@@ -81,15 +81,15 @@ Module HidNative
     Declare Function ReadDevice Lib "HID_Lib_Plus.dll" Alias "HID_ReadDevice" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
     Declare Function WriteDevice Lib "HID_Lib_Plus.dll" Alias "HID_WriteDevice" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
     ''' <summary>
-    ''' The array is passed ByRef here and in SetOutputReport, which marshals differently from the
-    ''' ByVal arrays of the other read and write calls.
+    ''' The array is passed ByVal here and in SetOutputReport, as in the other read and write calls,
+    ''' so the native side gets a pointer to the report bytes.
     ''' </summary>
-    Declare Function GetInputReport Lib "HID_Lib_Plus.dll" Alias "HID_GetInputReport" (ByVal p0 As Integer, ByRef p1() As Byte, ByVal p2 As Integer) As Integer
-    Declare Function SetOutputReport Lib "HID_Lib_Plus.dll" Alias "HID_SetOutputReport" (ByVal p0 As Integer, ByRef p1() As Byte, ByVal p2 As Integer) As Integer
+    Declare Function GetInputReport Lib "HID_Lib_Plus.dll" Alias "HID_GetInputReport" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
+    Declare Function SetOutputReport Lib "HID_Lib_Plus.dll" Alias "HID_SetOutputReport" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
     Declare Function SetFeature Lib "HID_Lib_Plus.dll" Alias "HID_SetFeature" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
     Declare Function GetFeature Lib "HID_Lib_Plus.dll" Alias "HID_GetFeature" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
     Declare Function GetNumInputBuffers Lib "HID_Lib_Plus.dll" Alias "HID_GetNumInputBuffers" (ByVal p0 As Integer) As Integer
-    Declare Function HidLibGetCaps Lib "HID_Lib_Plus.dll" Alias "HID_Lib_GetCaps" (ByVal p0 As Integer, ByVal p1 As HidCaps) As Object
+    Declare Function HidLibGetCaps Lib "HID_Lib_Plus.dll" Alias "HID_Lib_GetCaps" (ByVal p0 As Integer, ByRef p1 As HidCaps) As Integer
     Declare Function GetManufacturerString Lib "HID_Lib_Plus.dll" Alias "HID_GetManufacturerString" (ByVal p0 As Integer) As String
     Declare Function GetProductString Lib "HID_Lib_Plus.dll" Alias "HID_GetProductString" (ByVal p0 As Integer) As String
     Declare Function GetSerialNumberString Lib "HID_Lib_Plus.dll" Alias "HID_GetSerialNumberString" (ByVal p0 As Integer) As String
