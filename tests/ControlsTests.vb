@@ -54,6 +54,11 @@ Public Class ControlsTests
             Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_currentEffect") = 5, 2500))
             Assert.True(Program.WaitFor(Function() form.dgEffectos.CurrentRow.Index = 5))
             Assert.False(offUiThread, "the row was selected from the capture thread")
+
+            ' The last change at 23:59:59 yesterday: the clock has passed midnight since.
+            program.ClickCell(1, 6)
+            form.GetType().GetField("_lastTick", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, Date.Today.AddSeconds(-1))
+            Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_currentEffect") = 6, 1000))
         End Using
     End Sub
 

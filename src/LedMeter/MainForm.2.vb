@@ -1891,8 +1891,8 @@ Partial Public Class MainForm
                 ' Auto mode 2 changes effect once NumericSeconds.Value seconds have passed since
                 ' _lastTick, which is reset only when a change happens. It picks the new effect
                 ' with the same rules as mode 1.
-                If DateDiff(DateInterval.Second, _lastTick, TimeOfDay) >= NumericSeconds.Value Then
-                    _lastTick = TimeOfDay
+                If DateDiff(DateInterval.Second, _lastTick, Now) >= NumericSeconds.Value Then
+                    _lastTick = Now
                     Dim index As Integer = _currentEffect
                     Do While index = _currentEffect
                         index = CInt(Rnd() * (dgEffectos.Rows.Count - 1))

@@ -229,7 +229,7 @@ Partial Public Class MainForm
         chbManual.Checked = mode = 0
         chbPause.Checked = mode = 1
         chbTime.Checked = mode = 2
-        _lastTick = TimeOfDay
+        _lastTick = Now
     End Sub
 
     Private Sub SelectEffect(effect As Integer)
