@@ -32,7 +32,8 @@ Public Class DinamicIcon
         Try
 
             ' A fresh bitmap starts transparent, so rows 1, 6, 9 and 14 stay empty between frames
-            ' and bars.
+            ' and bars. The previous frame's bitmap is released first.
+            imgFinal.Dispose()
             imgFinal = New Bitmap(16, 16)
 
             If UsbOnL = True Then
