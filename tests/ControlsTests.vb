@@ -184,8 +184,8 @@ Public Class ControlsTests
             Assert.True(form.IsDisposed)
             Assert.False(form.NotifyIcon.Visible)
             Assert.True(capture.Join(1000))
-            Assert.False(program.Field(Of Boolean)("_isPaused"))
-            Assert.Equal(0, program.Field(Of Integer)("_lastSecond"))
+            Assert.False(program.Field(Of Boolean)("_leftAttached"))
+            Assert.Equal(0, program.Field(Of Integer)("_leftHandle"))
             Dim sent As Integer = program.Frames(Program.LeftBoard).Length
             Program.Pump(200)
             Assert.Equal(sent, program.Frames(Program.LeftBoard).Length)

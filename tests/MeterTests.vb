@@ -34,14 +34,14 @@ Public Class MeterTests
             program.AddSound("quiet", 0, 0)
             program.Start()
             program.Attach(Program.RightBoard)
-            Assert.True(Program.WaitFor(Function() program.Field(Of Boolean)("_isManual")))
-            Assert.False(program.Field(Of Boolean)("_isPaused"))
-            Assert.NotEqual(0, program.Field(Of Integer)("_pauseTicks"))
+            Assert.True(Program.WaitFor(Function() program.Field(Of Boolean)("_rightAttached")))
+            Assert.False(program.Field(Of Boolean)("_leftAttached"))
+            Assert.NotEqual(0, program.Field(Of Integer)("_rightHandle"))
             Assert.True(Program.WaitFor(Function() program.Frames(Program.RightBoard).Length > 0))
 
             File.Delete(Path.Combine(program.Folder, "boards", Program.RightBoard))
-            Assert.True(Program.WaitFor(Function() Not program.Field(Of Boolean)("_isManual"), 1000))
-            Assert.Equal(0, program.Field(Of Integer)("_pauseTicks"))
+            Assert.True(Program.WaitFor(Function() Not program.Field(Of Boolean)("_rightAttached"), 1000))
+            Assert.Equal(0, program.Field(Of Integer)("_rightHandle"))
             Program.Pump(100)
             Assert.Equal(Color.FromArgb(255, 255, 0, 0).ToArgb(), program.Form.NotifyIcon.Icon.ToBitmap().GetPixel(0, 8).ToArgb())
         End Using
@@ -73,21 +73,21 @@ Public Class MeterTests
             program.AddSound("a-loud", Program.Amplitude(26), 0)
             program.AddSound("b-silent", 0, 0)
             program.Start()
-            Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_timeStep") = 100))
+            Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_heldLeft") = 100))
 
             program.Form.cbSoundcard.SelectedIndex = 1
             Dim seen As New List(Of Integer) From {100}
             Dim clock = Stopwatch.StartNew()
             Do While clock.ElapsedMilliseconds < 2000 AndAlso seen.Last() <> 74
-                Dim held As Integer = program.Field(Of Integer)("_timeStep")
+                Dim held As Integer = program.Field(Of Integer)("_heldLeft")
                 If held <> seen.Last() Then seen.Add(held)
                 Thread.Sleep(1)
             Loop
             Assert.Equal({100, 93, 88, 84, 81, 79, 77, 76, 75, 74}, seen)
 
             program.Form.cbSoundcard.SelectedIndex = 0
-            Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_timeStep") <> 74))
-            Assert.Equal(100, program.Field(Of Integer)("_timeStep"))
+            Assert.True(Program.WaitFor(Function() program.Field(Of Integer)("_heldLeft") <> 74))
+            Assert.Equal(100, program.Field(Of Integer)("_heldLeft"))
         End Using
     End Sub
 

@@ -14,10 +14,10 @@ Partial Public Class MainForm
         While True
             Dim nSamples = CInt(_peakLevel)
 
-            ' The loop below reads indices (0..7, 0..1, 0). So _stepSizes must give the array at
+            ' The loop below reads indices (0..7, 0..1, 0). So _readShape must give the array at
             ' least 8 entries in the first dimension, 2 in the second and 1 in the third, or
             ' GetValue throws.
-            Dim waveData As Array = _captureBuffer.Read(0, GetType(Short), LockFlag.FromWriteCursor, _stepSizes)
+            Dim waveData As Array = _captureBuffer.Read(0, GetType(Short), LockFlag.FromWriteCursor, _readShape)
             Dim Sum_Left As Integer = 0
             Dim Sum_Right As Integer = 0
 
@@ -46,28 +46,28 @@ Partial Public Class MainForm
             If Sum_Left = 0 Then Sum_Left = 1
             If Sum_Right = 0 Then Sum_Right = 1
             ' Level in dB relative to full scale (32768), shifted so that full scale lands on
-            ' _effectIndex; the Double result is rounded when stored in the Integer. A mean of
-            ' 1000 gives 20·log10(1000/32768) ≈ -30.3, so an integer _effectIndex N yields N - 30.
-            Sum_Left = _effectIndex + 20 * Math.Log10(Sum_Left / 32768)
-            Sum_Right = _effectIndex + 20 * Math.Log10(Sum_Right / 32768)
-            ' 74 is the meter's floor, and the same 74 is subtracted when _speedValue and
-            ' _levelLeft are formed, so a level at the floor reads 0 there. These values must
+            ' _levelCeiling; the Double result is rounded when stored in the Integer. A mean of
+            ' 1000 gives 20·log10(1000/32768) ≈ -30.3, so an integer _levelCeiling N yields N - 30.
+            Sum_Left = _levelCeiling + 20 * Math.Log10(Sum_Left / 32768)
+            Sum_Right = _levelCeiling + 20 * Math.Log10(Sum_Right / 32768)
+            ' 74 is the meter's floor, and the same 74 is subtracted when _levelLeft and
+            ' _levelRight are formed, so a level at the floor reads 0 there. These values must
             ' change together.
             If Sum_Left < 74 Then Sum_Left = 74
             If Sum_Right < 74 Then Sum_Right = 74
-            ' The ceiling is applied after the floor, so if _effectIndex were below 74 the ceiling
+            ' The ceiling is applied after the floor, so if _levelCeiling were below 74 the ceiling
             ' would win and the level would end up under the floor.
-            If Sum_Left > _effectIndex Then Sum_Left = _effectIndex
-            If Sum_Right > _effectIndex Then Sum_Right = _effectIndex
+            If Sum_Left > _levelCeiling Then Sum_Left = _levelCeiling
+            If Sum_Right > _levelCeiling Then Sum_Right = _levelCeiling
             ' meterL, meterR, tmpL and tmpR take the held levels before they are updated below.
             ' The decay step depends on the gap between the old held level and the new reading, so
             ' this order matters.
-            Dim meterL As Double = Sum_Left - _timeStep
-            Dim meterR As Double = Sum_Right - _manualStep
+            Dim meterL As Double = Sum_Left - _heldLeft
+            Dim meterR As Double = Sum_Right - _heldRight
             ' tmpL keeps the held level as a Double so that a fractional step can be added before
             ' truncating.
-            Dim tmpL As Double = _timeStep
-            Dim tmpR As Double = _manualStep
+            Dim tmpL As Double = _heldLeft
+            Dim tmpR As Double = _heldRight
 
             ' One decay step is the gap divided by _levelDecayRate; with a rate above 1 the held
             ' level falls by that fraction of the remaining gap each pass.
@@ -75,59 +75,59 @@ Partial Public Class MainForm
             Dim stepL As Double = Math.Abs(varL)
             Dim varR As Double = meterR / _levelDecayRate
             Dim stepR As Double = Math.Abs(varR)
-            ' Rises are taken at once and only falls are slowed. After this line _timeStep is
+            ' Rises are taken at once and only falls are slowed. After this line _heldLeft is
             ' never below Sum_Left, so the next test only handles a falling level.
-            If _timeStep < Sum_Left Then _timeStep = Sum_Left
-            If _timeStep > Sum_Left Then
+            If _heldLeft < Sum_Left Then _heldLeft = Sum_Left
+            If _heldLeft > Sum_Left Then
                 ' If one step would reach or pass the new reading, the held level snaps to it, so
                 ' it never drops below Sum_Left. With rate 4, held 98 and reading 74 give a gap of
                 ' 24 and a step of 6, so 98 becomes 92. On the next pass 92 - 4.5 = 87.5 truncates
                 ' to 87.
-                If stepL < Math.Abs(Sum_Left - _timeStep) Then
+                If stepL < Math.Abs(Sum_Left - _heldLeft) Then
                     tmpL += varL
                     ' Fix truncates toward zero. For positive levels tmpL stays strictly above the
                     ' whole number Sum_Left here, so the truncated result is never below it.
-                    _timeStep = CInt(Fix(tmpL))
+                    _heldLeft = CInt(Fix(tmpL))
                 Else
-                    _timeStep = Sum_Left
+                    _heldLeft = Sum_Left
                 End If
             End If
-            ' Right channel: the same hold-and-decay rule, using _manualStep, meterR and stepR.
-            If _manualStep < Sum_Right Then _manualStep = Sum_Right
-            If _manualStep > Sum_Right Then
-                If stepR < Math.Abs(Sum_Right - _manualStep) Then
+            ' Right channel: the same hold-and-decay rule, using _heldRight, meterR and stepR.
+            If _heldRight < Sum_Right Then _heldRight = Sum_Right
+            If _heldRight > Sum_Right Then
+                If stepR < Math.Abs(Sum_Right - _heldRight) Then
                     tmpR += varR
-                    _manualStep = CInt(Fix(tmpR))
+                    _heldRight = CInt(Fix(tmpR))
                 Else
-                    _manualStep = Sum_Right
+                    _heldRight = Sum_Right
                 End If
             End If
-            ' Offsets above the floor: _speedValue follows the left channel and _levelLeft the
-            ' right channel. Both are 0 at the floor and at most _effectIndex - 74.
-            _speedValue = _timeStep - 74
-            _levelLeft = _manualStep - 74
+            ' Offsets above the floor: _levelLeft follows the left channel and _levelRight the
+            ' right channel. Both are 0 at the floor and at most _levelCeiling - 74.
+            _levelLeft = _heldLeft - 74
+            _levelRight = _heldRight - 74
 
             ' Maps the left offset to a lamp step 1..8: 0–4 → 1, 5–8 → 2, 9–12 → 3, 13–15 → 4,
             ' 16–18 → 5, 19–21 → 6, 22–24 → 7, above 24 → 8. The tests run in ascending order and
             ' each later match overwrites the earlier one, so they must stay in this order. A
-            ' negative offset leaves _levelRight at its previous value.
-            If _speedValue >= 0 Then _levelRight = 1
-            If _speedValue > 4 Then _levelRight = 2
-            If _speedValue > 8 Then _levelRight = 3
-            If _speedValue > 12 Then _levelRight = 4
-            If _speedValue > 15 Then _levelRight = 5
-            If _speedValue > 18 Then _levelRight = 6
-            If _speedValue > 21 Then _levelRight = 7
-            If _speedValue > 24 Then _levelRight = 8
-            ' The same ladder maps the right offset into _pauseStep.
-            If _levelLeft >= 0 Then _pauseStep = 1
-            If _levelLeft > 4 Then _pauseStep = 2
-            If _levelLeft > 8 Then _pauseStep = 3
-            If _levelLeft > 12 Then _pauseStep = 4
-            If _levelLeft > 15 Then _pauseStep = 5
-            If _levelLeft > 18 Then _pauseStep = 6
-            If _levelLeft > 21 Then _pauseStep = 7
-            If _levelLeft > 24 Then _pauseStep = 8
+            ' negative offset leaves _stepLeft at its previous value.
+            If _levelLeft >= 0 Then _stepLeft = 1
+            If _levelLeft > 4 Then _stepLeft = 2
+            If _levelLeft > 8 Then _stepLeft = 3
+            If _levelLeft > 12 Then _stepLeft = 4
+            If _levelLeft > 15 Then _stepLeft = 5
+            If _levelLeft > 18 Then _stepLeft = 6
+            If _levelLeft > 21 Then _stepLeft = 7
+            If _levelLeft > 24 Then _stepLeft = 8
+            ' The same ladder maps the right offset into _stepRight.
+            If _levelRight >= 0 Then _stepRight = 1
+            If _levelRight > 4 Then _stepRight = 2
+            If _levelRight > 8 Then _stepRight = 3
+            If _levelRight > 12 Then _stepRight = 4
+            If _levelRight > 15 Then _stepRight = 5
+            If _levelRight > 18 Then _stepRight = 6
+            If _levelRight > 21 Then _stepRight = 7
+            If _levelRight > 24 Then _stepRight = 8
 
 
             ' Effects are separate If blocks, so only the block matching _currentEffect writes
@@ -136,84 +136,84 @@ Partial Public Class MainForm
             ' bounds repeat the ladder above and must change with it.
             If _currentEffect = 0 Then
                 ' EfVUMeter
-                If _speedValue >= 0 And _speedValue <= 4 Then
+                If _levelLeft >= 0 And _levelLeft <= 4 Then
                     LeftLed1.Bright = 255
                 Else
                     LeftLed1.Bright = 0
                 End If
-                If _speedValue > 4 And _speedValue <= 8 Then
+                If _levelLeft > 4 And _levelLeft <= 8 Then
                     LeftLed2.Bright = 255
                 Else
                     LeftLed2.Bright = 0
                 End If
-                If _speedValue > 8 And _speedValue <= 12 Then
+                If _levelLeft > 8 And _levelLeft <= 12 Then
                     LeftLed3.Bright = 255
                 Else
                     LeftLed3.Bright = 0
                 End If
-                If _speedValue > 12 And _speedValue <= 15 Then
+                If _levelLeft > 12 And _levelLeft <= 15 Then
                     LeftLed4.Bright = 255
                 Else
                     LeftLed4.Bright = 0
                 End If
-                If _speedValue > 15 And _speedValue <= 18 Then
+                If _levelLeft > 15 And _levelLeft <= 18 Then
                     LeftLed5.Bright = 255
                 Else
                     LeftLed5.Bright = 0
                 End If
-                If _speedValue > 18 And _speedValue <= 21 Then
+                If _levelLeft > 18 And _levelLeft <= 21 Then
                     LeftLed6.Bright = 255
                 Else
                     LeftLed6.Bright = 0
                 End If
-                If _speedValue > 21 And _speedValue <= 24 Then
+                If _levelLeft > 21 And _levelLeft <= 24 Then
                     LeftLed7.Bright = 255
                 Else
                     LeftLed7.Bright = 0
                 End If
-                If _speedValue > 24 Then
+                If _levelLeft > 24 Then
                     LeftLed8.Bright = 255
                 Else
                     LeftLed8.Bright = 0
                 End If
 
-                ' Right meter: the same bands, tested on _levelLeft.
-                If _levelLeft >= 0 And _levelLeft <= 4 Then
+                ' Right meter: the same bands, tested on _levelRight.
+                If _levelRight >= 0 And _levelRight <= 4 Then
                     RightLed1.Bright = 255
                 Else
                     RightLed1.Bright = 0
                 End If
-                If _levelLeft > 4 And _levelLeft <= 8 Then
+                If _levelRight > 4 And _levelRight <= 8 Then
                     RightLed2.Bright = 255
                 Else
                     RightLed2.Bright = 0
                 End If
-                If _levelLeft > 8 And _levelLeft <= 12 Then
+                If _levelRight > 8 And _levelRight <= 12 Then
                     RightLed3.Bright = 255
                 Else
                     RightLed3.Bright = 0
                 End If
-                If _levelLeft > 12 And _levelLeft <= 15 Then
+                If _levelRight > 12 And _levelRight <= 15 Then
                     RightLed4.Bright = 255
                 Else
                     RightLed4.Bright = 0
                 End If
-                If _levelLeft > 15 And _levelLeft <= 18 Then
+                If _levelRight > 15 And _levelRight <= 18 Then
                     RightLed5.Bright = 255
                 Else
                     RightLed5.Bright = 0
                 End If
-                If _levelLeft > 18 And _levelLeft <= 21 Then
+                If _levelRight > 18 And _levelRight <= 21 Then
                     RightLed6.Bright = 255
                 Else
                     RightLed6.Bright = 0
                 End If
-                If _levelLeft > 21 And _levelLeft <= 24 Then
+                If _levelRight > 21 And _levelRight <= 24 Then
                     RightLed7.Bright = 255
                 Else
                     RightLed7.Bright = 0
                 End If
-                If _levelLeft > 24 Then
+                If _levelRight > 24 Then
                     RightLed8.Bright = 255
                 Else
                     RightLed8.Bright = 0
@@ -224,83 +224,83 @@ Partial Public Class MainForm
             ' Effect 1 is a bar: every lamp whose band starts at or below the offset is lit, so
             ' lamp 1 is on whenever the offset is 0 or more.
             If _currentEffect = 1 Then
-                If _speedValue >= 0 Then
+                If _levelLeft >= 0 Then
                     LeftLed1.Bright = 255
                 Else
                     LeftLed1.Bright = 0
                 End If
-                If _speedValue > 4 Then
+                If _levelLeft > 4 Then
                     LeftLed2.Bright = 255
                 Else
                     LeftLed2.Bright = 0
                 End If
-                If _speedValue > 8 Then
+                If _levelLeft > 8 Then
                     LeftLed3.Bright = 255
                 Else
                     LeftLed3.Bright = 0
                 End If
-                If _speedValue > 12 Then
+                If _levelLeft > 12 Then
                     LeftLed4.Bright = 255
                 Else
                     LeftLed4.Bright = 0
                 End If
-                If _speedValue > 15 Then
+                If _levelLeft > 15 Then
                     LeftLed5.Bright = 255
                 Else
                     LeftLed5.Bright = 0
                 End If
-                If _speedValue > 18 Then
+                If _levelLeft > 18 Then
                     LeftLed6.Bright = 255
                 Else
                     LeftLed6.Bright = 0
                 End If
-                If _speedValue > 21 Then
+                If _levelLeft > 21 Then
                     LeftLed7.Bright = 255
                 Else
                     LeftLed7.Bright = 0
                 End If
-                If _speedValue > 24 Then
+                If _levelLeft > 24 Then
                     LeftLed8.Bright = 255
                 Else
                     LeftLed8.Bright = 0
                 End If
 
-                If _levelLeft >= 0 Then
+                If _levelRight >= 0 Then
                     RightLed1.Bright = 255
                 Else
                     RightLed1.Bright = 0
                 End If
-                If _levelLeft > 4 Then
+                If _levelRight > 4 Then
                     RightLed2.Bright = 255
                 Else
                     RightLed2.Bright = 0
                 End If
-                If _levelLeft > 8 Then
+                If _levelRight > 8 Then
                     RightLed3.Bright = 255
                 Else
                     RightLed3.Bright = 0
                 End If
-                If _levelLeft > 12 Then
+                If _levelRight > 12 Then
                     RightLed4.Bright = 255
                 Else
                     RightLed4.Bright = 0
                 End If
-                If _levelLeft > 15 Then
+                If _levelRight > 15 Then
                     RightLed5.Bright = 255
                 Else
                     RightLed5.Bright = 0
                 End If
-                If _levelLeft > 18 Then
+                If _levelRight > 18 Then
                     RightLed6.Bright = 255
                 Else
                     RightLed6.Bright = 0
                 End If
-                If _levelLeft > 21 Then
+                If _levelRight > 21 Then
                     RightLed7.Bright = 255
                 Else
                     RightLed7.Bright = 0
                 End If
-                If _levelLeft > 24 Then
+                If _levelRight > 24 Then
                     RightLed8.Bright = 255
                 Else
                     RightLed8.Bright = 0
@@ -313,7 +313,7 @@ Partial Public Class MainForm
             If _currentEffect = 2 Then ' Many pics
                 ' None of these Select blocks has a Case Else, so a step outside 1..8 leaves that
                 ' side's lamps as they were.
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 0
@@ -387,9 +387,9 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 200
                         LeftLed8.Bright = 255
                 End Select
-                ' The right meter repeats the left pattern, driven by _pauseStep instead of
-                ' _levelRight.
-                Select Case _pauseStep
+                ' The right meter repeats the left pattern, driven by _stepRight instead of
+                ' _stepLeft.
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 0
@@ -468,7 +468,7 @@ Partial Public Class MainForm
             ' Effect 3: lamps up to the step alternate 255 and 125, counted down from the top
             ' lamp, which is always 255; step 4 gives 125, 255, 125, 255.
             If _currentEffect = 3 Then ' Many flash 
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 0
@@ -542,7 +542,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 125
                         LeftLed8.Bright = 255
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 0
@@ -621,7 +621,7 @@ Partial Public Class MainForm
             ' Effect 4: the lamp at the step is 255 and its direct neighbours 125; at steps 1 and
             ' 8 only one neighbour exists.
             If _currentEffect = 4 Then ' Moving filter
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 125
@@ -695,7 +695,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 125
                         LeftLed8.Bright = 255
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 125
@@ -775,7 +775,7 @@ Partial Public Class MainForm
             ' 170, 0, 255.
             If _currentEffect = 5 Then
                 ' many pics
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 0
@@ -849,7 +849,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 0
                         LeftLed8.Bright = 255
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 0
@@ -928,7 +928,7 @@ Partial Public Class MainForm
             ' Effect 6 lights every lamp at 255 except the one at the step, which is off.
             If _currentEffect = 6 Then
                 ' Picture
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 0
                         LeftLed2.Bright = 255
@@ -1002,7 +1002,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 255
                         LeftLed8.Bright = 0
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 0
                         RightLed2.Bright = 255
@@ -1083,7 +1083,7 @@ Partial Public Class MainForm
             ' 255.
             If _currentEffect = 7 Then
                 ' Picture
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 20
@@ -1157,7 +1157,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 255
                         LeftLed8.Bright = 255
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 20
@@ -1238,7 +1238,7 @@ Partial Public Class MainForm
             ' 8 lights lamps 1–7 at 255 with lamp 8 off.
             If _currentEffect = 8 Then
                 ' Picture
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 0
                         LeftLed2.Bright = 20
@@ -1312,7 +1312,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 255
                         LeftLed8.Bright = 0
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 0
                         RightLed2.Bright = 20
@@ -1393,7 +1393,7 @@ Partial Public Class MainForm
             ' steps 1 and 2 light only one lamp.
             If _currentEffect = 9 Then
                 ' many pics
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 0
@@ -1467,7 +1467,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 0
                         LeftLed8.Bright = 255
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 0
@@ -1546,7 +1546,7 @@ Partial Public Class MainForm
             ' Effect 10 lights a single lamp at steps 1–7 and all eight at step 8.
             If _currentEffect = 10 Then
                 ' Many pics
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 0
@@ -1620,7 +1620,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 255
                         LeftLed8.Bright = 255
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 0
@@ -1701,7 +1701,7 @@ Partial Public Class MainForm
             ' the background. Step 8 turns lamp 8 off and leaves the rest at 255.
             If _currentEffect = 11 Then
                 ' Picture
-                Select Case _levelRight
+                Select Case _stepLeft
                     Case 1
                         LeftLed1.Bright = 255
                         LeftLed2.Bright = 20
@@ -1775,7 +1775,7 @@ Partial Public Class MainForm
                         LeftLed7.Bright = 255
                         LeftLed8.Bright = 0
                 End Select
-                Select Case _pauseStep
+                Select Case _stepRight
                     Case 1
                         RightLed1.Bright = 255
                         RightLed2.Bright = 20
@@ -1856,9 +1856,9 @@ Partial Public Class MainForm
             ' count equals 10, not at or above it, so a long silence switches once, and sound has
             ' to return before it can switch again.
             If _autoEffectMode = 1 Then
-                If _speedValue = 0 And _levelLeft = 0 Then
-                    _bytesCaptured += 1
-                    If _bytesCaptured = 10 Then
+                If _levelLeft = 0 And _levelRight = 0 Then
+                    _silentPasses += 1
+                    If _silentPasses = 10 Then
                         ' Starting from the current effect makes the loop below draw at least once
                         ' and reject the effect already shown.
                         Dim index As Integer = _currentEffect
@@ -1883,7 +1883,7 @@ Partial Public Class MainForm
                         BeginInvoke(New MethodInvoker(Sub() dgEffectos.CurrentCell = dgEffectos.Rows(index).Cells(0)))
                     End If
                 Else
-                    _bytesCaptured = 0
+                    _silentPasses = 0
                 End If
             End If
 
@@ -1906,39 +1906,39 @@ Partial Public Class MainForm
             End If
 
             ' Left meter frame: byte 0 is 0, then the lamps in reverse order, lamp 8 in byte 1
-            ' down to lamp 1 in byte 8. Each brightness 0..255 is looked up in _levelBuffer, so
-            ' _levelBuffer must cover index 255. Nine bytes go to handle _lastSecond, and a handle
+            ' down to lamp 1 in byte 8. Each brightness 0..255 is looked up in _brightnessTable, so
+            ' _brightnessTable must cover index 255. Nine bytes go to handle _leftHandle, and a handle
             ' of 0 sends nothing.
-            If _isPaused Then
+            If _leftAttached Then
                 _frameBuffer(0) = 0
-                _frameBuffer(1) = _levelBuffer(LeftLed8.Bright)
-                _frameBuffer(2) = _levelBuffer(LeftLed7.Bright)
-                _frameBuffer(3) = _levelBuffer(LeftLed6.Bright)
-                _frameBuffer(4) = _levelBuffer(LeftLed5.Bright)
-                _frameBuffer(5) = _levelBuffer(LeftLed4.Bright)
-                _frameBuffer(6) = _levelBuffer(LeftLed3.Bright)
-                _frameBuffer(7) = _levelBuffer(LeftLed2.Bright)
-                _frameBuffer(8) = _levelBuffer(LeftLed1.Bright)
-                If _lastSecond <> 0 Then
-                    HidDeviceInterop.HidNative.SetFeature(_lastSecond, _frameBuffer, 9)
+                _frameBuffer(1) = _brightnessTable(LeftLed8.Bright)
+                _frameBuffer(2) = _brightnessTable(LeftLed7.Bright)
+                _frameBuffer(3) = _brightnessTable(LeftLed6.Bright)
+                _frameBuffer(4) = _brightnessTable(LeftLed5.Bright)
+                _frameBuffer(5) = _brightnessTable(LeftLed4.Bright)
+                _frameBuffer(6) = _brightnessTable(LeftLed3.Bright)
+                _frameBuffer(7) = _brightnessTable(LeftLed2.Bright)
+                _frameBuffer(8) = _brightnessTable(LeftLed1.Bright)
+                If _leftHandle <> 0 Then
+                    HidDeviceInterop.HidNative.SetFeature(_leftHandle, _frameBuffer, 9)
                 End If
             End If
 
-            ' The right meter goes out in the same layout to _pauseTicks. It reuses _frameBuffer,
+            ' The right meter goes out in the same layout to _rightHandle. It reuses _frameBuffer,
             ' so the left frame has to be sent before these bytes overwrite it.
-            If _isManual Then
+            If _rightAttached Then
 
                 _frameBuffer(0) = 0
-                _frameBuffer(1) = _levelBuffer(RightLed8.Bright)
-                _frameBuffer(2) = _levelBuffer(RightLed7.Bright)
-                _frameBuffer(3) = _levelBuffer(RightLed6.Bright)
-                _frameBuffer(4) = _levelBuffer(RightLed5.Bright)
-                _frameBuffer(5) = _levelBuffer(RightLed4.Bright)
-                _frameBuffer(6) = _levelBuffer(RightLed3.Bright)
-                _frameBuffer(7) = _levelBuffer(RightLed2.Bright)
-                _frameBuffer(8) = _levelBuffer(RightLed1.Bright)
-                If _pauseTicks <> 0 Then
-                    HidDeviceInterop.HidNative.SetFeature(_pauseTicks, _frameBuffer, 9)
+                _frameBuffer(1) = _brightnessTable(RightLed8.Bright)
+                _frameBuffer(2) = _brightnessTable(RightLed7.Bright)
+                _frameBuffer(3) = _brightnessTable(RightLed6.Bright)
+                _frameBuffer(4) = _brightnessTable(RightLed5.Bright)
+                _frameBuffer(5) = _brightnessTable(RightLed4.Bright)
+                _frameBuffer(6) = _brightnessTable(RightLed3.Bright)
+                _frameBuffer(7) = _brightnessTable(RightLed2.Bright)
+                _frameBuffer(8) = _brightnessTable(RightLed1.Bright)
+                If _rightHandle <> 0 Then
+                    HidDeviceInterop.HidNative.SetFeature(_rightHandle, _frameBuffer, 9)
                 End If
             End If
 

@@ -52,30 +52,30 @@ Partial Public Class MainForm
     Private _executablePath As String
     Private _effectFileName As String
     '
-    Private _bytesCaptured As ULong
-    Private _speedValue As Integer
+    Private _silentPasses As ULong
     Private _levelLeft As Integer
     Private _levelRight As Integer
-    Private _pauseStep As Integer
-    Private _timeStep As Integer
-    Private _manualStep As Integer
-    Private _effectIndex As Integer
+    Private _stepLeft As Integer
+    Private _stepRight As Integer
+    Private _heldLeft As Integer
+    Private _heldRight As Integer
+    Private _levelCeiling As Integer
     Private _autoEffectMode As Integer
     Private _currentEffect As Integer
     Private _lastTick As DateTime
     Private _tickCount As Integer
     Private _trayIcon As DinamicIcon
-    Private _levelBuffer As Byte()
+    Private _brightnessTable As Byte()
     Private _deviceId As Short
     Private _frameBuffer As Byte()
-    Private _isPaused As Boolean
-    Private _isManual As Boolean
+    Private _leftAttached As Boolean
+    Private _rightAttached As Boolean
     Private _channel As Integer
     Private _deviceHandle As Integer
     Private _effectCode As Short
-    Private _lastSecond As Integer
-    Private _pauseTicks As Integer
-    Private _stepSizes As Integer() = {8, 2, 1}                 'Shape of each capture read
+    Private _leftHandle As Integer
+    Private _rightHandle As Integer
+    Private _readShape As Integer() = {8, 2, 1}                 'Shape of each capture read
     ' The boards' identities, as OpenDevice takes them: vendor, product, board, 0.
     Private Const _boardVendor As Integer = &H4D8
     Private Const _boardProduct As Integer = &H3F
@@ -106,15 +106,15 @@ Partial Public Class MainForm
             If Not createdNew Then End
         End If
         _levelDecayRate = 4
-        _levelBuffer = New Byte(255) {}
+        _brightnessTable = New Byte(255) {}
         For i As Integer = 0 To 255
-            _levelBuffer(i) = CByte(i)
+            _brightnessTable(i) = CByte(i)
         Next
         _frameBuffer = New Byte(8) {}
         Dim settings = SettingsAccess.Settings
         trbSpeed_scan.Value = settings.Speed
         trbLevel.Value = settings.Level
-        _effectIndex = trbLevel.Value
+        _levelCeiling = trbLevel.Value
         NumericSeconds.Value = settings.Seconds
 
         ' Row i stands for effect i; the State cell holds "On" or "None", as kept in the effects file.
@@ -175,8 +175,8 @@ Partial Public Class MainForm
         For i As Integer = 0 To 15
             colors(i) = Color.FromArgb(leds(i).Bright, colors(i))
         Next
-        Dim leftOn As Boolean = _isPaused
-        Dim rightOn As Boolean = _isManual
+        Dim leftOn As Boolean = _leftAttached
+        Dim rightOn As Boolean = _rightAttached
         BeginInvoke(New MethodInvoker(Sub()
                                           For Each led As Led In leds
                                               led.Invalidate()
@@ -187,8 +187,8 @@ Partial Public Class MainForm
 
     ''' <summary>Opens each board that has come and closes each one that has gone.</summary>
     Private Sub TimerTest_Tick(sender As Object, e As EventArgs) Handles TimerTest.Tick
-        CheckBoard(_leftBoard, _lastSecond, _isPaused)
-        CheckBoard(_rightBoard, _pauseTicks, _isManual)
+        CheckBoard(_leftBoard, _leftHandle, _leftAttached)
+        CheckBoard(_rightBoard, _rightHandle, _rightAttached)
     End Sub
 
     Private Sub CheckBoard(board As Short, ByRef handle As Integer, ByRef attached As Boolean)
@@ -208,7 +208,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub trbLevel_ValueChanged(sender As Object, e As EventArgs) Handles trbLevel.ValueChanged
-        _effectIndex = trbLevel.Value
+        _levelCeiling = trbLevel.Value
     End Sub
 
     Private Sub chbManual_Click(sender As Object, e As EventArgs) Handles chbManual.Click
@@ -296,8 +296,8 @@ Partial Public Class MainForm
         If _captureThread IsNot Nothing Then _captureThread.Abort()
         If _isCapturing Then _captureBuffer.Stop()
         _isCapturing = False
-        CloseBoard(_lastSecond, _isPaused)
-        CloseBoard(_pauseTicks, _isManual)
+        CloseBoard(_leftHandle, _leftAttached)
+        CloseBoard(_rightHandle, _rightAttached)
         NotifyIcon.Visible = False
         ' Kept for the next start; My.Application saves the settings at shutdown (SaveMySettingsOnExit).
         Dim settings = SettingsAccess.Settings
