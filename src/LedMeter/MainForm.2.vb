@@ -12,8 +12,6 @@ Partial Public Class MainForm
     ''' </summary>
     Public Sub updateProgress()
         While True
-            Dim nSamples = CInt(_peakLevel)
-
             ' The loop below reads indices (0..7, 0..1, 0). So _readShape must give the array at
             ' least 8 entries in the first dimension, 2 in the second and 1 in the third, or
             ' GetValue throws.

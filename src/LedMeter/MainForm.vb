@@ -307,7 +307,7 @@ Partial Public Class MainForm
         settings.Autoeffect = _autoEffectMode
         settings.Numb_eff = _currentEffect
         ' Mono saves a setting that was only read as empty, so each tray colour is set to what it reads.
-        For i As Integer = 1 To 8
+        For i As Integer = 1 To _ledsPerSide
             settings("LeftColor" & i) = settings("LeftColor" & i)
             settings("RightColor" & i) = settings("RightColor" & i)
         Next
