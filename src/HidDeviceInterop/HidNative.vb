@@ -71,28 +71,28 @@ Module HidNative
     ''' Alias names the exported function, so the VB name can change but the Alias and the argument
     ''' order and types must stay as declared. DeviceTest takes the same arguments as OpenDevice.
     ''' </summary>
-    Declare Function DeviceTest Lib "HID_Lib_Plus.dll" Alias "HID_DeviceTest" (ByVal p0 As Integer, ByVal p1 As Integer, ByVal p2 As Short, ByVal p3 As Short) As Integer
-    Declare Function OpenDevice Lib "HID_Lib_Plus.dll" Alias "HID_OpenDevice" (ByVal p0 As Integer, ByVal p1 As Integer, ByVal p2 As Short, ByVal p3 As Short) As Integer
-    Declare Function CloseDevice Lib "HID_Lib_Plus.dll" Alias "HID_CloseDevice" (ByVal p0 As Integer) As Integer
+    Declare Function DeviceTest Lib "HID_Lib_Plus.dll" Alias "HID_DeviceTest" (ByVal vendorId As Integer, ByVal productId As Integer, ByVal board As Short, ByVal p3 As Short) As Integer
+    Declare Function OpenDevice Lib "HID_Lib_Plus.dll" Alias "HID_OpenDevice" (ByVal vendorId As Integer, ByVal productId As Integer, ByVal board As Short, ByVal p3 As Short) As Integer
+    Declare Function CloseDevice Lib "HID_Lib_Plus.dll" Alias "HID_CloseDevice" (ByVal handle As Integer) As Integer
     ''' <summary>
     ''' A ByVal Byte array is passed as a pointer to its first element, so bytes written by the
     ''' native side appear in the caller's array. The array must be allocated before the call.
     ''' </summary>
-    Declare Function ReadDevice Lib "HID_Lib_Plus.dll" Alias "HID_ReadDevice" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
-    Declare Function WriteDevice Lib "HID_Lib_Plus.dll" Alias "HID_WriteDevice" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
+    Declare Function ReadDevice Lib "HID_Lib_Plus.dll" Alias "HID_ReadDevice" (ByVal handle As Integer, ByVal report() As Byte, ByVal length As Integer) As Integer
+    Declare Function WriteDevice Lib "HID_Lib_Plus.dll" Alias "HID_WriteDevice" (ByVal handle As Integer, ByVal report() As Byte, ByVal length As Integer) As Integer
     ''' <summary>
     ''' The array is passed ByVal here and in SetOutputReport, as in the other read and write calls,
     ''' so the native side gets a pointer to the report bytes.
     ''' </summary>
-    Declare Function GetInputReport Lib "HID_Lib_Plus.dll" Alias "HID_GetInputReport" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
-    Declare Function SetOutputReport Lib "HID_Lib_Plus.dll" Alias "HID_SetOutputReport" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
-    Declare Function SetFeature Lib "HID_Lib_Plus.dll" Alias "HID_SetFeature" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
-    Declare Function GetFeature Lib "HID_Lib_Plus.dll" Alias "HID_GetFeature" (ByVal p0 As Integer, ByVal p1() As Byte, ByVal p2 As Integer) As Integer
-    Declare Function GetNumInputBuffers Lib "HID_Lib_Plus.dll" Alias "HID_GetNumInputBuffers" (ByVal p0 As Integer) As Integer
-    Declare Function HidLibGetCaps Lib "HID_Lib_Plus.dll" Alias "HID_Lib_GetCaps" (ByVal p0 As Integer, ByRef p1 As HidCaps) As Integer
-    Declare Function GetManufacturerString Lib "HID_Lib_Plus.dll" Alias "HID_GetManufacturerString" (ByVal p0 As Integer) As String
-    Declare Function GetProductString Lib "HID_Lib_Plus.dll" Alias "HID_GetProductString" (ByVal p0 As Integer) As String
-    Declare Function GetSerialNumberString Lib "HID_Lib_Plus.dll" Alias "HID_GetSerialNumberString" (ByVal p0 As Integer) As String
+    Declare Function GetInputReport Lib "HID_Lib_Plus.dll" Alias "HID_GetInputReport" (ByVal handle As Integer, ByVal report() As Byte, ByVal length As Integer) As Integer
+    Declare Function SetOutputReport Lib "HID_Lib_Plus.dll" Alias "HID_SetOutputReport" (ByVal handle As Integer, ByVal report() As Byte, ByVal length As Integer) As Integer
+    Declare Function SetFeature Lib "HID_Lib_Plus.dll" Alias "HID_SetFeature" (ByVal handle As Integer, ByVal report() As Byte, ByVal length As Integer) As Integer
+    Declare Function GetFeature Lib "HID_Lib_Plus.dll" Alias "HID_GetFeature" (ByVal handle As Integer, ByVal report() As Byte, ByVal length As Integer) As Integer
+    Declare Function GetNumInputBuffers Lib "HID_Lib_Plus.dll" Alias "HID_GetNumInputBuffers" (ByVal handle As Integer) As Integer
+    Declare Function HidLibGetCaps Lib "HID_Lib_Plus.dll" Alias "HID_Lib_GetCaps" (ByVal handle As Integer, ByRef caps As HidCaps) As Integer
+    Declare Function GetManufacturerString Lib "HID_Lib_Plus.dll" Alias "HID_GetManufacturerString" (ByVal handle As Integer) As String
+    Declare Function GetProductString Lib "HID_Lib_Plus.dll" Alias "HID_GetProductString" (ByVal handle As Integer) As String
+    Declare Function GetSerialNumberString Lib "HID_Lib_Plus.dll" Alias "HID_GetSerialNumberString" (ByVal handle As Integer) As String
 #End Region
 
 End Module

@@ -19,7 +19,7 @@ Public Class DinamicIcon
     Public MyNotifyIcon As NotifyIcon
 
     <DllImport("user32.dll", EntryPoint:="DestroyIcon", CharSet:=CharSet.Auto)> _
-    Private Shared Function DestroyIcon(ByVal p0 As IntPtr) As Boolean
+    Private Shared Function DestroyIcon(ByVal handle As IntPtr) As Boolean
     End Function
 
 

@@ -1,7 +1,7 @@
 /* STAND-IN for the native HID_Lib_Plus.dll and its two USB LED boards, which do not exist here.
- * A board is attached while the file "<p0>_<p1>_<p2>_<p3>" (the four DeviceTest/OpenDevice
- * arguments in decimal) exists in the folder named by HID_LIB_DIR. Each feature report sent to an
- * open board is appended to its file as one line of hex bytes. */
+ * A board is attached while the file "<vendor_id>_<product_id>_<board>_<p3>" (the four
+ * DeviceTest/OpenDevice arguments in decimal) exists in the folder named by HID_LIB_DIR. Each
+ * feature report sent to an open board is appended to its file as one line of hex bytes. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -11,23 +11,23 @@
 
 static char *open_boards[MAX_HANDLES + 1]; /* handle N uses slot N; slot 0 is never used */
 
-static void board_path(char *path, size_t size, int p0, int p1, short p2, short p3)
+static void board_path(char *path, size_t size, int vendor_id, int product_id, short board, short p3)
 {
     const char *dir = getenv("HID_LIB_DIR");
-    snprintf(path, size, "%s/%d_%d_%d_%d", dir ? dir : ".", p0, p1, p2, p3);
+    snprintf(path, size, "%s/%d_%d_%d_%d", dir ? dir : ".", vendor_id, product_id, board, p3);
 }
 
-int HID_DeviceTest(int p0, int p1, short p2, short p3)
+int HID_DeviceTest(int vendor_id, int product_id, short board, short p3)
 {
     char path[4096];
-    board_path(path, sizeof path, p0, p1, p2, p3);
+    board_path(path, sizeof path, vendor_id, product_id, board, p3);
     return access(path, F_OK) == 0;
 }
 
-int HID_OpenDevice(int p0, int p1, short p2, short p3)
+int HID_OpenDevice(int vendor_id, int product_id, short board, short p3)
 {
     char path[4096];
-    board_path(path, sizeof path, p0, p1, p2, p3);
+    board_path(path, sizeof path, vendor_id, product_id, board, p3);
     if (access(path, F_OK) != 0)
         return 0;
     for (int handle = 1; handle <= MAX_HANDLES; handle++) {
