@@ -98,7 +98,7 @@ Public Class ControlsTests
         Using program As New Program()
             program.AddSound("quiet", Program.Amplitude(4), 0)
             program.Attach(Program.LeftBoard)
-            SettingsAccess.Settings.Numb_eff = 1
+            My.Settings.Numb_eff = 1
             Dim form = program.Start()
             Assert.True(Program.WaitFor(Function() program.Lamps("Left").Count(Function(b) b = 255) = 1))
             form.trbLevel.Value = 110
@@ -128,7 +128,7 @@ Public Class ControlsTests
             Program.Click(form.chbTime)
             program.ClickCell(0, 4)
             form.Close()
-            SettingsAccess.Settings.Save()
+            My.Settings.Save()
             Dim saved As New My.MySettings()
             Assert.Equal({95, 25, 7, 2, 4}, {saved.Level, saved.Speed, CInt(saved.Seconds), saved.Autoeffect, saved.Numb_eff})
             Assert.Equal({Color.FromArgb(255, 192, 192).ToArgb(), Color.Red.ToArgb()}, {saved.LeftColor1.ToArgb(), saved.RightColor8.ToArgb()})

@@ -9,8 +9,8 @@ Public Class MeterTests
             program.AddSound("loud-left", Program.Amplitude(26), 0)
             program.Attach(Program.LeftBoard)
             program.Attach(Program.RightBoard)
-            SettingsAccess.Settings.LeftColor8 = Color.Red
-            SettingsAccess.Settings.RightColor1 = Color.Blue
+            My.Settings.LeftColor8 = Color.Red
+            My.Settings.RightColor1 = Color.Blue
             program.Start()
             Assert.True(Program.WaitFor(Function() program.Lamps("Left").SequenceEqual({0, 0, 0, 0, 0, 0, 0, 255})))
             Assert.Equal({255, 0, 0, 0, 0, 0, 0, 0}, program.Lamps("Right"))
@@ -56,7 +56,7 @@ Public Class MeterTests
             For i As Integer = 0 To offsets.Length - 1
                 program.AddSound("level" & i.ToString("00"), Program.Amplitude(offsets(i)), 0)
             Next
-            SettingsAccess.Settings.Numb_eff = 1
+            My.Settings.Numb_eff = 1
             program.Start()
             For i As Integer = 0 To offsets.Length - 1
                 program.Form.cbSoundcard.SelectedIndex = i

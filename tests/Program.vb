@@ -21,7 +21,7 @@ Public Class Program
         Environment.SetEnvironmentVariable("DIRECTSOUND_CAPTURE_DIR", Folder)
         Environment.SetEnvironmentVariable("HID_LIB_DIR", Path.Combine(Folder, "boards"))
         File.Delete(EffectsFile)
-        Dim settings = SettingsAccess.Settings
+        Dim settings = My.Settings
         settings.Speed = 20
         settings.Level = 100
         settings.Seconds = 10

@@ -111,7 +111,7 @@ Partial Public Class MainForm
             _brightnessTable(i) = CByte(i)
         Next
         _frameBuffer = New Byte(8) {}
-        Dim settings = SettingsAccess.Settings
+        Dim settings = My.Settings
         trbSpeed_scan.Value = settings.Speed
         trbLevel.Value = settings.Level
         _levelCeiling = trbLevel.Value
@@ -165,7 +165,7 @@ Partial Public Class MainForm
     ''' the UI thread, the tray showing each lamp in its tray colour with the lamp's brightness as alpha.
     ''' </summary>
     Private Sub UpdateLedColors()
-        Dim settings = SettingsAccess.Settings
+        Dim settings = My.Settings
         Dim leds As Led() = {LeftLed1, LeftLed2, LeftLed3, LeftLed4, LeftLed5, LeftLed6, LeftLed7, LeftLed8,
             RightLed1, RightLed2, RightLed3, RightLed4, RightLed5, RightLed6, RightLed7, RightLed8}
         Dim colors As Color() = {settings.LeftColor1, settings.LeftColor2, settings.LeftColor3, settings.LeftColor4,
@@ -300,7 +300,7 @@ Partial Public Class MainForm
         CloseBoard(_rightHandle, _rightAttached)
         NotifyIcon.Visible = False
         ' Kept for the next start; My.Application saves the settings at shutdown (SaveMySettingsOnExit).
-        Dim settings = SettingsAccess.Settings
+        Dim settings = My.Settings
         settings.Speed = trbSpeed_scan.Value
         settings.Level = trbLevel.Value
         settings.Seconds = NumericSeconds.Value
